@@ -1,0 +1,37 @@
+''' <summary>
+''' Micon 1 shows the info picture and 2 the question picture; any other value keeps the picture
+''' already on the form.
+''' </summary>
+Module ModMessagMsgBox
+    Public Const TITLE = "Blackout"
+    Public Const ERRORMSG = "Error"
+    Public Message As Short
+    Public Result As Short
+
+    'This is returned by the form when something is clicked
+    Public Function MBox(ByVal Mtxt As String, ByVal Mbut0 As String, ByVal Mbut1 As String, ByVal Mbut2 As String, ByVal Micon As Integer, ByVal Mtitle As String) As Integer
+        Dim MsgForm As FrmMessageBox = FrmMessageBox
+        MsgForm.RTBMessage.Text = Mtxt
+        FrmMessageBox.LblTitle.Text = "   " & Mtitle
+        MsgForm.BtnOne.Text = Mbut0
+        MsgForm.BtnTwo.Text = Mbut1
+        MsgForm.BtnThree.Text = Mbut2
+
+        If Micon = 1 Then
+            FrmMessageBox.PictureBox1.Image = My.Resources.MSGBInfo1
+        ElseIf Micon = 2 Then
+            FrmMessageBox.PictureBox1.Image = My.Resources.MsgboxQuestion1
+        End If
+
+        ' An empty caption leaves that button's visibility as it already was.
+        If Mbut1 <> "" Then
+            MsgForm.BtnTwo.Visible = True
+        End If
+        If Mbut2 <> "" Then
+            MsgForm.BtnThree.Visible = True
+        End If
+
+        MsgForm = Nothing
+        FrmMessageBox.ShowDialog()
+    End Function
+End Module
