@@ -9,7 +9,7 @@ Module ModMessagMsgBox
     Public Result As Short
 
     'This is returned by the form when something is clicked
-    Public Function MBox(ByVal Mtxt As String, ByVal Mbut0 As String, ByVal Mbut1 As String, ByVal Mbut2 As String, ByVal Micon As Integer, ByVal Mtitle As String) As Integer
+    Public Function MBox(ByVal Mtxt As String, ByVal Mbut0 As String, ByVal Mbut1 As String, ByVal Mbut2 As String, Optional ByVal Micon As Integer = 0, Optional ByVal Mtitle As String = TITLE) As Integer
         Dim MsgForm As FrmMessageBox = FrmMessageBox
         MsgForm.RTBMessage.Text = Mtxt
         FrmMessageBox.LblTitle.Text = "   " & Mtitle
