@@ -185,8 +185,9 @@ Public Class JobTests
                    input.Controls.OfType(Of TextBox)().Single().Text = change.Item2
                    input.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
                End Sub)
-            WaitUntil(Function() change.Item3.Text = change.Item2)
-            Assert.Equal(change.Item2, Ui(Function() change.Item4.Text))
+            ' The score label, set last, shows the name alone only once the change is made
+            WaitUntil(Function() change.Item4.Text = change.Item2)
+            Assert.Equal(change.Item2, Ui(Function() change.Item3.Text))
         Next
         OHBII.My.Settings.Reload()
         With OHBII.My.Settings
