@@ -33,8 +33,8 @@ Friend Module Driver
                             CardsBuiltBehindReminder = TheCards(1) IsNot Nothing
                             RegisteredAtStart = OHBII.My.Settings.Registered
                             TableForm = OHBII.My.MyProject.Forms.Table
-                            reminder.BtnContinue.PerformClick()
                         End Sub)
+        Press(reminder.BtnContinue)
         WaitUntil(Function() TableForm.Visible AndAlso TableForm.StatusArea.Text.Contains("welcome"))
         StatusAtStart = Ui(Function() TableForm.StatusArea.Text)
     End Sub
@@ -73,12 +73,9 @@ Friend Module Driver
     ''' <summary>Clicks button 0, 1 or 2 of the next message box and returns its title and text.</summary>
     Friend Function Answer(button As Integer) As String
         Dim text = Shown()
-        Ui(Sub()
-               Dim box = Msg()
-               box.RTBMessage.Text = ""
-               Dim buttons = {box.BtnOne, box.BtnTwo, box.BtnThree}
-               buttons(button).PerformClick()
-           End Sub)
+        Dim box = Ui(Function() Msg())
+        Ui(Sub() box.RTBMessage.Text = "")
+        Press({box.BtnOne, box.BtnTwo, box.BtnThree}(button))
         Return text
     End Function
 
@@ -87,6 +84,12 @@ Friend Module Driver
         WaitUntil(Function() Application.OpenForms.OfType(Of F)().Any(Function(x) x.Visible))
         Return Ui(Function() Application.OpenForms.OfType(Of F)().First(Function(x) x.Visible))
     End Function
+
+    ''' <summary>Clicks a button once it can take a click: Mono ignores PerformClick until the button's window exists.</summary>
+    Friend Sub Press(button As Button)
+        WaitUntil(Function() button.CanSelect)
+        Post(AddressOf button.PerformClick)
+    End Sub
 
     Friend Sub Click(item As ToolStripMenuItem)
         Post(Sub() item.PerformClick())
@@ -101,10 +104,8 @@ Friend Module Driver
     End Function
 
     Friend Sub Bid(text As String)
-        Post(Sub()
-                 TableForm.TBbid.Text = text
-                 TableForm.BtnBid.PerformClick()
-             End Sub)
+        Ui(Sub() TableForm.TBbid.Text = text)
+        Press(TableForm.BtnBid)
     End Sub
 
     ''' <summary>Waits for the bid box and makes a bid that the rules accept.</summary>

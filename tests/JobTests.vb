@@ -164,7 +164,7 @@ Public Class JobTests
         Assert.Equal(OHBII.My.Resources.OHBLRules, rules)
         Assert.Contains("19 hands", rules)
         Assert.True(Ui(Function() help.RTBRules.ReadOnly))
-        Post(Sub() help.BtnClose.PerformClick())
+        Press(help.BtnClose)
         WaitUntil(Function() Not help.Visible)
     End Sub
 
@@ -181,10 +181,8 @@ Public Class JobTests
             ' The InputBox of Visual Basic's run-time library is a plain Form
             WaitUntil(Function() Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is GetType(Form) AndAlso f.Visible))
             Dim input = Ui(Function() Application.OpenForms.Cast(Of Form)().First(Function(f) f.GetType() Is GetType(Form)))
-            Ui(Sub()
-                   input.Controls.OfType(Of TextBox)().Single().Text = change.Item2
-                   input.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
-               End Sub)
+            Ui(Sub() input.Controls.OfType(Of TextBox)().Single().Text = change.Item2)
+            Press(Ui(Function() input.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK")))
             ' The score label, set last, shows the name alone only once the change is made
             WaitUntil(Function() change.Item4.Text = change.Item2)
             Assert.Equal(change.Item2, Ui(Function() change.Item3.Text))
@@ -216,7 +214,7 @@ Public Class JobTests
         Dim info = Ui(Function() OHBII.My.MyProject.Application.Info)
         Assert.Equal(info.Title, Ui(Function() about.LabelProductName.Text))
         Assert.Equal("Version " & info.Version.ToString(), Ui(Function() about.LabelVersion.Text))
-        Post(Sub() about.OKButton.PerformClick())
+        Press(about.OKButton)
         WaitUntil(Function() Not about.Visible)
     End Sub
 
