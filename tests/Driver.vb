@@ -76,7 +76,14 @@ Friend Module Driver
         Dim box = Ui(Function() Msg())
         Ui(Sub() box.RTBMessage.Text = "")
         Press({box.BtnOne, box.BtnTwo, box.BtnThree}(button))
+        ' Goes on once the program is past this box: out of every dialog, or showing its next message
+        WaitUntil(Function() Not InDialog() OrElse (Msg().Visible AndAlso Msg().RTBMessage.Text <> ""))
         Return text
+    End Function
+
+    ''' <summary>True while the program's thread is inside a modal dialog; call it on that thread.</summary>
+    Friend Function InDialog() As Boolean
+        Return New StackTrace().GetFrames().Any(Function(f) f.GetMethod().Name = "ShowDialog")
     End Function
 
     ''' <summary>The open dialog of type F, once it shows.</summary>

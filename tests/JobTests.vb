@@ -150,7 +150,6 @@ Public Class JobTests
         Ui(Sub() GameStarted = True)
         Click(TableForm.ExitToolStripMenuItem1)
         Assert.StartsWith("Really Exit?", Answer(1))
-        WaitUntil(Function() Not Msg().Visible)
         Assert.True(Ui(Function() TableForm.Visible))
         Assert.True(GameStarted)
     End Sub
@@ -165,7 +164,7 @@ Public Class JobTests
         Assert.Contains("19 hands", rules)
         Assert.True(Ui(Function() help.RTBRules.ReadOnly))
         Press(help.BtnClose)
-        WaitUntil(Function() Not help.Visible)
+        WaitUntil(Function() Not InDialog())
     End Sub
 
     <Fact>
@@ -215,7 +214,7 @@ Public Class JobTests
         Assert.Equal(info.Title, Ui(Function() about.LabelProductName.Text))
         Assert.Equal("Version " & info.Version.ToString(), Ui(Function() about.LabelVersion.Text))
         Press(about.OKButton)
-        WaitUntil(Function() Not about.Visible)
+        WaitUntil(Function() Not InDialog())
     End Sub
 
     <Fact>
