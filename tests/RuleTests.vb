@@ -99,11 +99,11 @@ Public Class RuleTests
                             NumRoundsPlayed = 0
                             Return Enumerable.Range(1, 19).Select(Function(r)
                                                                       NumRounds()
-                                                                      Assert.All(NumCardsHand.Skip(1), Sub(n) Assert.Equal(NumCardsDealt, n))
-                                                                      Return (Cards:=CInt(NumCardsDealt), Label:=TableForm.LblRounds.Text)
+                                                                      Return (Cards:=CInt(NumCardsDealt), Hands:=NumCardsHand.Skip(1).Select(Function(n) CInt(n)).ToArray(), Label:=TableForm.LblRounds.Text)
                                                                   End Function).ToArray()
                         End Function)
         Assert.Equal({10, 9, 8, 7, 6, 5, 4, 3, 2, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10}, rounds.Select(Function(r) r.Cards))
+        Assert.All(rounds, Sub(r) Assert.Equal({r.Cards, r.Cards, r.Cards, r.Cards}, r.Hands))
         Assert.Equal("A 1 card Hand.", rounds(9).Label)
     End Sub
 
