@@ -604,6 +604,9 @@ Public Sub SetUpMove(ByVal Who As Byte, ByVal WhichCard As Short)
         If GameStarted = False Then
             Exit Sub
         End If
+        ' Nobody is to play while the card moves and the trick is taken, so card_Click ignores a
+        ' second click; the rotation below or WhoWon names the next player.
+        CurrentPlayer = 20
         ' NumCardsHand must drop before the next player is asked, because GetCardsToPlay uses a
         ' count of 1 to play the last card directly.
         NumCardsHand(Who) -= 1

@@ -137,10 +137,15 @@ Public Class JobTests
         ClickCard(cardsGiven(1))
         Assert.StartsWith("You have the suit", Answer(0))
         Assert.Equal(cardsGiven.OrderBy(Function(i) i), Held(Player))
-        ClickCard(cardsGiven(0))
+        ' A quick second click, taken while the first card moves, plays nothing
+        Ui(Sub()
+               ClickCard(cardsGiven(0))
+               ClickCard(cardsGiven(1))
+           End Sub)
         WaitUntil(Function() Cards(cardsGiven(0)).Position <> Player)
         Assert.Contains(" played " & Cards(cardsGiven(0)).DisplayName, Ui(Function() TableForm.StatusArea.Text))
         Assert.Equal({cardsGiven(1)}, Held(Player))
+        Assert.Equal(1, CInt(Ui(Function() NumCardsHand(Player))))
         WaitForUsersTurn()
     End Sub
 
