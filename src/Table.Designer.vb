@@ -79,7 +79,6 @@ Partial Class Table
         'MenuStrip1
         '
         Me.MenuStrip1.BackColor = System.Drawing.Color.Turquoise
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpF1ToolStripMenuItem, Me.PlayF2ToolStripMenuItem, Me.ExitToolStripMenuItem1, Me.HelpF1ToolStripMenuItem1, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem, Me.ResetStatisticsToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(746, 24)
@@ -189,6 +188,7 @@ Partial Class Table
         Me.ResetStatisticsToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
         Me.ResetStatisticsToolStripMenuItem.Text = "Game Statistics"
         Me.ResetStatisticsToolStripMenuItem.ToolTipText = "See how many games you have won or lost"
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpF1ToolStripMenuItem, Me.PlayF2ToolStripMenuItem, Me.ExitToolStripMenuItem1, Me.HelpF1ToolStripMenuItem1, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem, Me.ResetStatisticsToolStripMenuItem})
         '
         'GamesWonRecordToolStripMenuItem
         '

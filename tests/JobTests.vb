@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports OHBII
 
 ''' <summary>One test for each job of the menu, driven through the running program.</summary>
@@ -162,7 +163,8 @@ Public Class JobTests
     <Fact>
     Public Sub HelpShowsTheRules()
         Start()
-        Click(TableForm.HelpF1ToolStripMenuItem1)
+        ' F1 through the form's own key handling, which finds the menu's shortcut
+        Post(Sub() GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(TableForm, {Windows.Forms.Message.Create(TableForm.Handle, &H100, New IntPtr(Keys.F1), IntPtr.Zero), Keys.F1}))
         Dim help = Dialog(Of Help1)()
         Dim rules = Ui(Function() help.RTBRules.Text)
         Assert.Equal(OHBII.My.Resources.OHBLRules, rules)
