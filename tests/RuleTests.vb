@@ -161,6 +161,26 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub ASettingNeverChangedKeepsItsDefaultThroughASave()
+        Try
+            ' A first start, with no saved file: a speed is chosen and saved, the names are never changed
+            For Each saved In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories).Where(Function(f) f.Contains("OHBII.Tests_"))
+                IO.File.Delete(saved)
+            Next
+            With New OHBII.My.MySettings()
+                .Speed = 50
+                .Save()
+            End With
+            ' A new instance reads the file afresh
+            With New OHBII.My.MySettings()
+                Assert.Equal({"Player", "West", "North", "East"}, {.Sname, .Wname, .NName, .Ename})
+            End With
+        Finally
+            OHBII.My.Settings.Save()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ComputerPlayersFollowTheSuitLedWhenTheyCan()
         Start()
         ' North led the five of diamonds, spades are trumps and East plays next, with its bid and tricks
