@@ -62,8 +62,8 @@ Module ModDealing
         Table.LblRounds.Text = "A " + num + " card Hand."
     End Sub
     Private Sub DealCards(ByVal Who As Byte, ByVal TheCard As Short)
-        ' Once Speed is 150, as set below, this gives a delay of 2.
-        DelayMS = My.Settings.Speed - 148
+        ' Dealing keeps a quick pace of 2 ms a step, whatever the speed of play.
+        DelayMS = 2
         Select Case Who
             Case 4 ' East
                 ' Position is set before the animation, so the card counts as dealt while it is
@@ -118,9 +118,6 @@ Module ModDealing
 
         End Select
         PlayCardSound()
-        ' Speed is overwritten with 150 after every card and saved.
-        My.Settings.Speed = 150
-        My.Settings.Save()
     End Sub
     ' Set of subs to deal the next card either for 1 or 4.
     Public Sub Deal()
@@ -297,9 +294,9 @@ Module ModDealing
             ' Starting offsets for each seat's stack; DealCards adds 20 per card, so they must be
             ' reset every hand.
             TopEast = 160 : TopWest = 160 : LeftSouth = 106 : LeftNorth = 216
-            ' -1, 5 and 20 lie outside the card, suit and seat ranges and mark that nothing is
-            ' chosen yet.
-            StartCard = -1 : SecondCard = -1 : ThirdCard = -1 : FourthCard = -1 : CurrentSuit = 5
+            ' 0, 5 and 20 lie outside the card, suit and seat ranges and mark that nothing is
+            ' chosen yet; Cards(0) is never filled, so its Value is 0.
+            StartCard = 0 : SecondCard = 0 : ThirdCard = 0 : FourthCard = 0 : CurrentSuit = 5
             .LblTrumps.Text = "Trumps:"
             CurrentPlayer = 20
             .StatusArea.Clear()

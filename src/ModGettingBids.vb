@@ -5,12 +5,12 @@ Module ModGettingBids
         DelayMS = My.Settings.Speed + 500
         BidsMade(Who) = GetBid(Who)
         ' The bids of players 2, 3 and 4 must not add up to the cards dealt, so the current bid is
-        ' lowered by one when they do.
-        If ((BidsMade(2) + BidsMade(4) + BidsMade(3)) = NumCardsDealt) Then BidsMade(Who) -= 1
+        ' lowered by one when they do, or raised to one from a bid of 0, as no bid is negative.
+        If ((BidsMade(2) + BidsMade(4) + BidsMade(3)) = NumCardsDealt) Then BidsMade(Who) += If(BidsMade(Who) = 0, 1, -1)
         ' The dealer bids last, so the dealer's bid must also keep all four bids, player 1's
         ' included, from totalling the cards dealt.
         If (Dealer = Who) Then
-            If (BidsMade(1) + BidsMade(2) + BidsMade(3) + BidsMade(4)) = NumCardsDealt Then BidsMade(Who) -= 1
+            If (BidsMade(1) + BidsMade(2) + BidsMade(3) + BidsMade(4)) = NumCardsDealt Then BidsMade(Who) += If(BidsMade(Who) = 0, 1, -1)
         End If
 
         Select Case Who

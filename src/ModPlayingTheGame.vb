@@ -223,19 +223,22 @@ Private Sub MoveTable(ByVal WhichCard As Short, ByVal Who As Byte)
                             "game and it has been recorded in the statistics. See Menu.", _
                               "Right", "", "", 1, "Congratulations")
             End If
-            If Score(1) = Score(2) Or Score(1) = Score(3) Or Score(1) = Score(4) Then
+            ' A draw is a top score that two or more players share; a tie below the top leaves the
+            ' win above as it is.
+            Dim Top As Short = Math.Max(Math.Max(Score(1), Score(2)), Math.Max(Score(3), Score(4)))
+            If Score(1) = Top And (Score(1) = Score(2) Or Score(1) = Score(3) Or Score(1) = Score(4)) Then
                 Result = MBox("Unfortunately " & My.Settings.Sname & " that " & _
                                "game was drawn so nothing " & _
                             "will be added to the statistics.", _
                               "Right", "", "", 1, "A Draw.")
             End If
-            If Score(2) = Score(4) Or Score(2) = Score(3) Then
+            If Score(2) = Top And (Score(2) = Score(4) Or Score(2) = Score(3)) Then
                 Result = MBox("Unfortunately " & My.Settings.Sname & " that " & _
                                "game was drawn so nothing " & _
                             "will be added to the statistics.", _
                               "Right", "", "", 1, "A Draw.")
             End If
-            If Score(3) = Score(4) Then
+            If Score(3) = Top And Score(3) = Score(4) Then
                 Result = MBox("Unfortunately " & My.Settings.Sname & " that " & _
                                "game was drawn so nothing " & _
                             "will be added to the statistics.", _
@@ -789,16 +792,18 @@ Private Function HighestInHand(ByVal Who As Byte) As Short
         Return HighestC
     End Function
 ''' <summary>
-''' Every value test ends the loop, so this returns the lowest-numbered card held by Who whose Value
-''' is 1 to 13. It returns 0 only when the hand is empty.
+''' Returns the lowest card held by Who, the Ace counting above the King, and the lowest-numbered
+''' card of that value. It returns 0 only when the hand is empty.
 ''' </summary>
 Private Function LowestInHand(ByVal Who As Byte) As Short
         Dim LowestC As Short = Nothing
         Dim count As Short
         'Find lowest in Hand this function should always return a card.
+        ' Each value, from 2 up to the King and then the Ace, is looked for in the whole hand.
+        For Each Target As Short In {2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 1}
         For count = 1 To 52
 
-            If Cards(count).Position = Who Then
+            If Cards(count).Position = Who And Cards(count).Value = Target Then
 
                 If Cards(count).Value = 2 Then
                     LowestC = count
@@ -841,6 +846,8 @@ Private Function LowestInHand(ByVal Who As Byte) As Short
                     Exit For
                 End If
             End If
+        Next
+        If LowestC <> 0 Then Exit For
         Next
         Return LowestC
     End Function
@@ -973,9 +980,9 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
                                     SetUpMove(Who, CardToPlay)
                                     GoTo endit
                                 End If
-                                If Cards(count).Value > StartCard And _
-                                Cards(count).Value > SecondCard And _
-                                Cards(count).Value > FourthCard Then
+                                If Cards(count).Value > Cards(StartCard).Value And _
+                                Cards(count).Value > Cards(SecondCard).Value And _
+                                Cards(count).Value > Cards(ThirdCard).Value Then
                                     CardToPlay = count
                                     SetUpMove(Who, CardToPlay)
                                     GoTo endit

@@ -8,9 +8,9 @@ Module ModVars
     ''' <summary>
     ''' nShowCmd takes a value such as SW_SHOWNORMAL.
     ''' </summary>
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Long,
+    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As IntPtr,
                     ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String,
-                    ByVal lpDirectory As String, ByVal nShowCmd As Long) As Long
+                    ByVal lpDirectory As String, ByVal nShowCmd As Integer) As IntPtr
 #End Region
 
 #Region "Structures for easy storage"
@@ -32,7 +32,7 @@ Module ModVars
 
 #Region "Variables only"
     'Timing Variables
-    Public Declare Function GetTickCount Lib "kernel32" Alias "GetTickCount" () As Long
+    Public Declare Function GetTickCount Lib "kernel32" Alias "GetTickCount" () As UInteger
     Public lngTickStore As Long
     'Delay defined in milliseconds
     Public DelayMS As Short

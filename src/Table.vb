@@ -42,15 +42,14 @@ Public Class Table
 
 
     Public Sub SortPlacePack()
-        Dim id As Short, x As Short, y As Short
+        Dim id As Short, x As Single, y As Single
         ' The pack is stacked starting from the point (370,270).
         y = 270
         x = 370
         For id = 1 To 52
             Card = New PictureBox
-            ' Card.Location is compared with the point here, not assigned, and the Boolean result
-            ' is stored in Position.
-            Cards(id).Position = CBool(Card.Location = New Point(x, y))
+            ' Each card sits half a pixel up and left of the previous one, in the deck (Position 0).
+            Card.Location = New Point(x, y) : Cards(id).Position = Deck
             x = x - 0.5
             y = y - 0.5
             Card.Image = My.Resources.CBS

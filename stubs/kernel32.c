@@ -1,11 +1,12 @@
 /* Stand-in for Windows' kernel32, which this machine lacks: only GetTickCount, as ModVars declares it
-   (Long, so 64-bit). It returns milliseconds from a monotonic clock. Mono loads it as libkernel32.so. */
+   (a 32-bit DWORD, UInteger). It returns milliseconds from a monotonic clock. Mono loads it as
+   libkernel32.so. */
 #include <stdint.h>
 #include <time.h>
 
-int64_t GetTickCount(void)
+uint32_t GetTickCount(void)
 {
     struct timespec now;
     clock_gettime(CLOCK_MONOTONIC, &now);
-    return (int64_t)now.tv_sec * 1000 + now.tv_nsec / 1000000;
+    return (uint32_t)((uint64_t)now.tv_sec * 1000 + now.tv_nsec / 1000000);
 }

@@ -202,14 +202,23 @@ Public Class JobTests
     <Fact>
     Public Sub ChangeSpeedSavesFastSlowAndMedium()
         Start()
-        For Each speed In {(TableForm.FastToolStripMenuItem, 50, "Faster Speed of Play"),
-                           (TableForm.SlowToolStripMenuItem, 300, "Slower Speed of Play"),
-                           (TableForm.MediumToolStripMenuItem, 150, "Medium Speed of Play")}
+        For Each speed In {(TableForm.SlowToolStripMenuItem, 300, "Slower Speed of Play"),
+                           (TableForm.MediumToolStripMenuItem, 150, "Medium Speed of Play"),
+                           (TableForm.FastToolStripMenuItem, 50, "Faster Speed of Play")}
             Click(speed.Item1)
             Assert.StartsWith(speed.Item3, Answer(0))
             OHBII.My.Settings.Reload()
             Assert.Equal(speed.Item2, OHBII.My.Settings.Speed)
         Next
+        ' A deal keeps the speed chosen
+        Ui(Sub() GameStarted = True)
+        NextHand(10)
+        Bid()
+        WaitForUsersTurn()
+        OHBII.My.Settings.Reload()
+        Assert.Equal(50, OHBII.My.Settings.Speed)
+        Click(TableForm.MediumToolStripMenuItem)
+        Answer(0)
     End Sub
 
     <Fact>

@@ -86,10 +86,16 @@ Public Class RuleTests
                                BidsMade(Player) = 2 : BidsMade(West) = 0 : BidsMade(North) = 0
                                AnnounceBids(East)
                                made.Add(BidsMade(East))
+                               ' East's low cards make 0, and the three computer bids would total the 2 cards dealt: 1
+                               Deal(East, Spades, 2, 3)
+                               NumCardsDealt = 2 : Dealer = North
+                               BidsMade(West) = 1 : BidsMade(North) = 1
+                               AnnounceBids(East)
+                               made.Add(BidsMade(East))
                                Return made.ToArray()
                            End Function)
-        Assert.Equal({3, 4, 1, 1, 2, 2}, bids)
-        Assert.Contains("Bid: 2 Tricks made: ", Ui(Function() TableForm.LblBidE.Text))
+        Assert.Equal({3, 4, 1, 1, 2, 2, 1}, bids)
+        Assert.Contains("Bid: 1 Tricks made: ", Ui(Function() TableForm.LblBidE.Text))
     End Sub
 
     <Fact>
@@ -146,10 +152,11 @@ Public Class RuleTests
         Start()
         Dim before = OHBII.My.Settings.NGWS
         ' Oh Hell: a made bid scores the tricks and 10, a missed bid the tricks alone; the user wins alone
-        Dim won = EndAGame(False, {2, 0, 0, 1}, {2, 1, 0, 3}, {100, 90, 90, 80})
+        ' while West and North tie below
+        Dim won = EndAGame(False, {2, 0, 0, 1}, {2, 1, 1, 3}, {100, 90, 90, 80})
         Assert.Equal({"Hand Over", "Congratulations", "Game Over"}, won.Titles)
-        Assert.Equal({112, 90, 100, 81}, won.Scores)
-        Assert.Equal({"12", "0", "10", "1"}, won.Texts)
+        Assert.Equal({112, 90, 90, 81}, won.Scores)
+        Assert.Equal({"12", "0", "0", "1"}, won.Texts)
         Assert.Equal(before + 1, won.Wins(0))
         ' Blackout: only a made bid scores; West's missed bid is blacked out and West ties the user
         Dim drawn = EndAGame(True, {1, 2, 2, 0}, {1, 0, 2, 0}, {50, 61, 40, 30})
@@ -183,18 +190,20 @@ Public Class RuleTests
     <Fact>
     Public Sub ComputerPlayersFollowTheSuitLedWhenTheyCan()
         Start()
-        ' North led the five of diamonds, spades are trumps and East plays next, with its bid and tricks
-        For Each play In {(2, 0, {3, 13, 40, 15}, 13),  ' East wants tricks: the king of diamonds
-                          (1, 1, {3, 13, 40, 15}, 3),   ' East has made its bid: the three of diamonds
-                          (2, 0, {40, 15}, 40)}         ' East has no diamond and wants tricks: it trumps
+        ' North led the five of diamonds (or of hearts), spades are trumps and East plays next, with its bid and tricks
+        For Each play In {(2, 0, {3, 13, 40, 15}, 13, 5),    ' East wants tricks: the king of diamonds
+                          (2, 0, {29, 39, 40, 15}, 39, 31),  ' hearts led: the king of hearts, by value, not card number
+                          (1, 1, {3, 13, 40, 15}, 3, 5),     ' East has made its bid: the three of diamonds
+                          (2, 0, {40, 15}, 40, 5),           ' East has no diamond and wants tricks: it trumps
+                          (2, 0, {14, 28}, 28, 5)}           ' no diamond and no trump: the lowest card, not the ace
             Dim played = Quickly(Function()
                                      GameStarted = True
                                      Deal(East, Spades, play.Item3)
                                      BidsMade(East) = play.Item1 : TricksMade(East) = play.Item2
                                      PlayerStarting = North : PlayerSecond = East : PlayerThird = Player : PlayerLast = West
-                                     StartCard = 5 : SecondCard = -1 : ThirdCard = -1 : FourthCard = -1
+                                     StartCard = play.Item5 : SecondCard = 0 : ThirdCard = 0 : FourthCard = 0
                                      Cards(StartCard).Position = Discard
-                                     CurrentSuit = Diamonds
+                                     CurrentSuit = Cards(StartCard).IntSuit
                                      GetCardsToPlay(East)
                                      Return CInt(SecondCard)
                                  End Function)
