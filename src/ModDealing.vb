@@ -269,16 +269,16 @@ Module ModDealing
     Public Sub DeckToLeft()
 
         DelayMS = My.Settings.Speed + 50
-        Dim x As Short = 12
-        Dim y As Short = 32
+        Dim x As Single = 12
+        Dim y As Single = 32
         PauseIt()
         For i = 1 To 52
             If Cards(i).Position = 0 Then
                 TheCards(i).Left = x
                 TheCards(i).Top = y
                 TheCards(i).BringToFront()
-                ' x and y are Short, so each sum is rounded to even when stored: 12 + 0.5 gives 12
-                ' and 32 - 0.5 gives 32, and every undealt card lands on the same spot.
+                ' x and y are Single, so each undealt card sits half a pixel right of and above
+                ' the previous one, rounded to whole pixels when placed.
                 x = x + 0.5
                 y = y - 0.5
                 TheCards(i).Visible = True
@@ -350,7 +350,7 @@ Module ModDealing
             If GameStarted = False Then
                 Randomize()
                 Dealer = Int(Rnd() * 4)
-                If Dealer = 0 Then Dealer = 1 ' If Dealer came out as 0 then set to 1
+                If Dealer = 0 Then Dealer = 4 ' If Dealer came out as 0 then East deals
                 If Dealer = 4 Then UpdateStatus(My.Settings.Ename + " is Dealing.", 1)
                 If Dealer = 1 Then UpdateStatus(My.Settings.Sname + " you are Dealing.", 1)
                 If Dealer = 2 Then UpdateStatus(My.Settings.Wname + "  is Dealing.", 1)
@@ -402,10 +402,9 @@ Module ModDealing
         ' this never returns. The largest deal is 10 x 4 = 40 cards plus the trump card, 41 of 52.
         Do While CardIsOK = False
             Do
-                Randomize()
-                ' Rnd() * 52 rounds to 0 through 52; 0 is rejected, so only indexes 1 to 52 come
-                ' out.
-                MyCard = CInt(Rnd() * 52)
+                ' Rnd is seeded by Randomize in SetUpCards and NewGame, not once per draw, and
+                ' Int(Rnd() * 52) + 1 gives the indexes 1 to 52, each as likely as the others.
+                MyCard = Int(Rnd() * 52) + 1
             Loop Until MyCard <> 0
             If Cards(MyCard).Position = 0 Then
                 r = MyCard : CardIsOK = True

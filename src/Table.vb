@@ -17,6 +17,7 @@ Public Class Table
         ' The gradient runs from (0,0) to (Width,23), and the brush repeats it to fill the whole
         ' client area.
         g.FillRectangle(brush, Me.ClientRectangle)
+        brush.Dispose()
     End Sub
 
     Private Sub Table_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -175,7 +176,7 @@ Public Class Table
         'To see if you can bid
         'Trap for nothng entered
 
-        If TBbid.Text = vbNullString OrElse Not IsNumeric(TBbid.Text) Then
+        If TBbid.Text = vbNullString OrElse Not IsNumeric(TBbid.Text) OrElse CInt(TBbid.Text) < 0 Then
             Result = MBox(My.Settings.Sname & " you must enter an appropriate bid. See label.", "Right", vbNullString, vbNullString, , "No Bid.")
             TBbid.Focus()
             Exit Sub
@@ -216,8 +217,9 @@ Public Class Table
         Dim Flag As String
         Dim Temp As String
         Flag = "Please enter your name."
-        ' InputBox returns an empty string on Cancel, and that empty string is saved as the name.
+        ' InputBox returns an empty string on Cancel, which leaves the name as it was.
         Temp = InputBox(Flag)
+        If Temp = "" Then Exit Sub
         My.Settings.Sname = Temp
         My.Settings.Save()
         ' The name label and the score label are both refreshed so they show the same name.
@@ -231,6 +233,7 @@ Public Class Table
         Dim Temp As String
         Flag = "Please enter a name for West."
         Temp = InputBox(Flag)
+        If Temp = "" Then Exit Sub
         My.Settings.Wname = Temp
         My.Settings.Save()
         LblNameW.Text = My.Settings.Wname
@@ -242,6 +245,7 @@ Public Class Table
         Dim Temp As String
         Flag = "Please enter a name for North."
         Temp = InputBox(Flag)
+        If Temp = "" Then Exit Sub
         My.Settings.NName = Temp
         My.Settings.Save()
         LblNameN.Text = My.Settings.NName
@@ -253,6 +257,7 @@ Public Class Table
         Dim Temp As String
         Flag = "Please enter a name for East."
         Temp = InputBox(Flag)
+        If Temp = "" Then Exit Sub
         My.Settings.EName = Temp
         My.Settings.Save()
         LblNameEast.Text = My.Settings.Ename
