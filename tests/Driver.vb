@@ -53,7 +53,14 @@ Friend Module Driver
 
     Friend Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Integer = 60)
         Dim deadline = Date.Now.AddSeconds(seconds)
-        Do Until Ui(condition)
+        Do Until Ui(Function()
+                        ' Mono's text box can throw while the program is still filling it: ask again
+                        Try
+                            Return condition()
+                        Catch ex As NullReferenceException
+                            Return False
+                        End Try
+                    End Function)
             If Date.Now > deadline Then Throw New TimeoutException(Ui(Function() TableForm.StatusArea.Text))
             Thread.Sleep(50)
         Loop
