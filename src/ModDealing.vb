@@ -401,11 +401,9 @@ Module ModDealing
         ' Keeps drawing until an undealt card (Position 0) turns up, so with no undealt card left
         ' this never returns. The largest deal is 10 x 4 = 40 cards plus the trump card, 41 of 52.
         Do While CardIsOK = False
-            Do
-                ' Rnd is seeded by Randomize in SetUpCards and NewGame, not once per draw, and
-                ' Int(Rnd() * 52) + 1 gives the indexes 1 to 52, each as likely as the others.
-                MyCard = Int(Rnd() * 52) + 1
-            Loop Until MyCard <> 0
+            ' Rnd is seeded by Randomize in SetUpCards and NewGame, not once per draw, and
+            ' Int(Rnd() * 52) + 1 gives the indexes 1 to 52, each as likely as the others.
+            MyCard = Int(Rnd() * 52) + 1
             If Cards(MyCard).Position = 0 Then
                 r = MyCard : CardIsOK = True
                 Return r
