@@ -25,21 +25,21 @@ Partial Class Table
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Table))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.HelpF1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PlayF3ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PlayF2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ExitToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HelpF1ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HelpF1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ChangeYourNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ChangeWestNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ChangeNorthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ChnageEastNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CardsPlaySlowlyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ChangeEastNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ChangeSpeedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FastToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SlowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MediumToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ResetStatisticsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GameStatisticsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GamesWonRecordToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DeleteStatisticsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusArea = New System.Windows.Forms.RichTextBox()
@@ -85,13 +85,13 @@ Partial Class Table
         Me.MenuStrip1.TabIndex = 358
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'HelpF1ToolStripMenuItem
+        'PlayF3ToolStripMenuItem
         '
-        Me.HelpF1ToolStripMenuItem.Name = "HelpF1ToolStripMenuItem"
-        Me.HelpF1ToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.HelpF1ToolStripMenuItem.Size = New System.Drawing.Size(107, 20)
-        Me.HelpF1ToolStripMenuItem.Text = "Play Oh Hell - F3"
-        Me.HelpF1ToolStripMenuItem.ToolTipText = "Click here to play Oh Hell"
+        Me.PlayF3ToolStripMenuItem.Name = "PlayF3ToolStripMenuItem"
+        Me.PlayF3ToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.PlayF3ToolStripMenuItem.Size = New System.Drawing.Size(107, 20)
+        Me.PlayF3ToolStripMenuItem.Text = "Play Oh Hell - F3"
+        Me.PlayF3ToolStripMenuItem.ToolTipText = "Click here to play Oh Hell"
         '
         'PlayF2ToolStripMenuItem
         '
@@ -101,25 +101,25 @@ Partial Class Table
         Me.PlayF2ToolStripMenuItem.Text = "Play Blackout -F2"
         Me.PlayF2ToolStripMenuItem.ToolTipText = "Click here to Play Blackout'"
         '
-        'ExitToolStripMenuItem1
+        'ExitToolStripMenuItem
         '
-        Me.ExitToolStripMenuItem1.Name = "ExitToolStripMenuItem1"
-        Me.ExitToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
-        Me.ExitToolStripMenuItem1.Size = New System.Drawing.Size(88, 20)
-        Me.ExitToolStripMenuItem1.Text = "Exit - Ctrl + X"
-        Me.ExitToolStripMenuItem1.ToolTipText = "Click here to exit the game"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(88, 20)
+        Me.ExitToolStripMenuItem.Text = "Exit - Ctrl + X"
+        Me.ExitToolStripMenuItem.ToolTipText = "Click here to exit the game"
         '
-        'HelpF1ToolStripMenuItem1
+        'HelpF1ToolStripMenuItem
         '
-        Me.HelpF1ToolStripMenuItem1.Name = "HelpF1ToolStripMenuItem1"
-        Me.HelpF1ToolStripMenuItem1.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.HelpF1ToolStripMenuItem1.Size = New System.Drawing.Size(67, 20)
-        Me.HelpF1ToolStripMenuItem1.Text = "Help - F1"
-        Me.HelpF1ToolStripMenuItem1.ToolTipText = "Click here for help file"
+        Me.HelpF1ToolStripMenuItem.Name = "HelpF1ToolStripMenuItem"
+        Me.HelpF1ToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.HelpF1ToolStripMenuItem.Size = New System.Drawing.Size(67, 20)
+        Me.HelpF1ToolStripMenuItem.Text = "Help - F1"
+        Me.HelpF1ToolStripMenuItem.ToolTipText = "Click here for help file"
         '
         'OptionsToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ChangeYourNameToolStripMenuItem, Me.ChangeWestNameToolStripMenuItem, Me.ChangeNorthNameToolStripMenuItem, Me.ChnageEastNameToolStripMenuItem, Me.CardsPlaySlowlyToolStripMenuItem})
+        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ChangeYourNameToolStripMenuItem, Me.ChangeWestNameToolStripMenuItem, Me.ChangeNorthNameToolStripMenuItem, Me.ChangeEastNameToolStripMenuItem, Me.ChangeSpeedToolStripMenuItem})
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
         Me.OptionsToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
         Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(81, 20)
@@ -144,18 +144,18 @@ Partial Class Table
         Me.ChangeNorthNameToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
         Me.ChangeNorthNameToolStripMenuItem.Text = "Change North name"
         '
-        'ChnageEastNameToolStripMenuItem
+        'ChangeEastNameToolStripMenuItem
         '
-        Me.ChnageEastNameToolStripMenuItem.Name = "ChnageEastNameToolStripMenuItem"
-        Me.ChnageEastNameToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
-        Me.ChnageEastNameToolStripMenuItem.Text = "Change East name"
+        Me.ChangeEastNameToolStripMenuItem.Name = "ChangeEastNameToolStripMenuItem"
+        Me.ChangeEastNameToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
+        Me.ChangeEastNameToolStripMenuItem.Text = "Change East name"
         '
-        'CardsPlaySlowlyToolStripMenuItem
+        'ChangeSpeedToolStripMenuItem
         '
-        Me.CardsPlaySlowlyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FastToolStripMenuItem, Me.SlowToolStripMenuItem, Me.MediumToolStripMenuItem})
-        Me.CardsPlaySlowlyToolStripMenuItem.Name = "CardsPlaySlowlyToolStripMenuItem"
-        Me.CardsPlaySlowlyToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
-        Me.CardsPlaySlowlyToolStripMenuItem.Text = "Change Speed Card Play"
+        Me.ChangeSpeedToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FastToolStripMenuItem, Me.SlowToolStripMenuItem, Me.MediumToolStripMenuItem})
+        Me.ChangeSpeedToolStripMenuItem.Name = "ChangeSpeedToolStripMenuItem"
+        Me.ChangeSpeedToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
+        Me.ChangeSpeedToolStripMenuItem.Text = "Change Speed Card Play"
         '
         'FastToolStripMenuItem
         '
@@ -181,14 +181,14 @@ Partial Class Table
         Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(52, 20)
         Me.AboutToolStripMenuItem.Text = "About"
         '
-        'ResetStatisticsToolStripMenuItem
+        'GameStatisticsToolStripMenuItem
         '
-        Me.ResetStatisticsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GamesWonRecordToolStripMenuItem, Me.DeleteStatisticsToolStripMenuItem})
-        Me.ResetStatisticsToolStripMenuItem.Name = "ResetStatisticsToolStripMenuItem"
-        Me.ResetStatisticsToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
-        Me.ResetStatisticsToolStripMenuItem.Text = "Game Statistics"
-        Me.ResetStatisticsToolStripMenuItem.ToolTipText = "See how many games you have won or lost"
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpF1ToolStripMenuItem, Me.PlayF2ToolStripMenuItem, Me.ExitToolStripMenuItem1, Me.HelpF1ToolStripMenuItem1, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem, Me.ResetStatisticsToolStripMenuItem})
+        Me.GameStatisticsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GamesWonRecordToolStripMenuItem, Me.DeleteStatisticsToolStripMenuItem})
+        Me.GameStatisticsToolStripMenuItem.Name = "GameStatisticsToolStripMenuItem"
+        Me.GameStatisticsToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
+        Me.GameStatisticsToolStripMenuItem.Text = "Game Statistics"
+        Me.GameStatisticsToolStripMenuItem.ToolTipText = "See how many games you have won or lost"
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlayF3ToolStripMenuItem, Me.PlayF2ToolStripMenuItem, Me.ExitToolStripMenuItem, Me.HelpF1ToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem, Me.GameStatisticsToolStripMenuItem})
         '
         'GamesWonRecordToolStripMenuItem
         '
@@ -592,9 +592,9 @@ Partial Class Table
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents PlayF2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpF1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PlayF3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResetStatisticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GameStatisticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GamesWonRecordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteStatisticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusArea As System.Windows.Forms.RichTextBox
@@ -618,8 +618,8 @@ Partial Class Table
     Friend WithEvents LblGameScoreS As System.Windows.Forms.Label
     Friend WithEvents LblTrumps As System.Windows.Forms.Label
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
-    Friend WithEvents ExitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpF1ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpF1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BidBox As System.Windows.Forms.GroupBox
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents BtnBid As System.Windows.Forms.Button
@@ -629,8 +629,8 @@ Partial Class Table
     Friend WithEvents ChangeYourNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ChangeWestNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ChangeNorthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ChnageEastNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CardsPlaySlowlyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeEastNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeSpeedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FastToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SlowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MediumToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

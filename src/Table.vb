@@ -112,7 +112,7 @@ Public Class Table
 
     End Sub
 
-    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         If GameStarted = True Then 'Asks the player if they are sure that they want to quit.
             Result = MBox(My.Settings.Sname & " you are in the middle of a game, are you sure you wish to exit?",
                           "Exit",
@@ -167,7 +167,7 @@ Public Class Table
         End If
     End Sub
 
-    Private Sub HelpF1ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpF1ToolStripMenuItem1.Click
+    Private Sub HelpF1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpF1ToolStripMenuItem.Click
         Help1.ShowDialog()
     End Sub
 
@@ -252,7 +252,7 @@ Public Class Table
         LblGameScoreN.Text = My.Settings.NName
     End Sub
 
-    Private Sub ChnageEastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChnageEastNameToolStripMenuItem.Click
+    Private Sub ChangeEastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeEastNameToolStripMenuItem.Click
         Dim Flag As String
         Dim Temp As String
         Flag = "Please enter a name for East."
@@ -314,7 +314,7 @@ Public Class Table
         Result = MBox(My.Settings.Sname & " your game will now play at medium speed, but much depends on the speed of your computer", "Right", vbNullString, vbNullString, , "Medium Speed of Play")
     End Sub
 
-    Private Sub HelpF1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpF1ToolStripMenuItem.Click
+    Private Sub PlayF3ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlayF3ToolStripMenuItem.Click
         If GameStarted = True Then
             Result = MBox(My.Settings.Sname & " you are in the middle of a game, are you sure you wish to start a new one?",
                          "Yes",

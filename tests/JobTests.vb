@@ -69,7 +69,7 @@ Public Class JobTests
     <Fact>
     Public Sub PlayOhHellScoresTricksAndTenForAMadeBid()
         Start()
-        Dim hand = PlayAGame(TableForm.HelpF1ToolStripMenuItem, 9)
+        Dim hand = PlayAGame(TableForm.PlayF3ToolStripMenuItem, 9)
         Assert.False(OHBII.My.Settings.Blackout)
         Assert.Equal(" You are playing Oh Hell", Ui(Function() TableForm.Text))
         For seat = 0 To 3
@@ -154,7 +154,7 @@ Public Class JobTests
     Public Sub ExitDuringAGameAsksFirstAndCancelKeepsPlaying()
         Start()
         Ui(Sub() GameStarted = True)
-        Click(TableForm.ExitToolStripMenuItem1)
+        Click(TableForm.ExitToolStripMenuItem)
         Assert.StartsWith("Really Exit?", Answer(1))
         Assert.True(Ui(Function() TableForm.Visible))
         Assert.True(GameStarted)
@@ -181,7 +181,7 @@ Public Class JobTests
             (TableForm.ChangeYourNameToolStripMenuItem, "Sam", TableForm.LblNameS, TableForm.LblGameScoreS),
             (TableForm.ChangeWestNameToolStripMenuItem, "Wendy", TableForm.LblNameW, TableForm.LblGameScoreW),
             (TableForm.ChangeNorthNameToolStripMenuItem, "Nora", TableForm.LblNameN, TableForm.LblGameScoreN),
-            (TableForm.ChnageEastNameToolStripMenuItem, "Ed", TableForm.LblNameEast, TableForm.LblGameScoreE)}
+            (TableForm.ChangeEastNameToolStripMenuItem, "Ed", TableForm.LblNameEast, TableForm.LblGameScoreE)}
         For Each change In changes
             Click(change.Item1)
             ' The InputBox of Visual Basic's run-time library is a plain Form
