@@ -76,23 +76,21 @@ Public Class Table
     Private Sub card_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Clicks are ignored unless it is the south player's turn, so cards cannot be played out
         ' of turn.
-        If CurrentPlayer <> 1 Then Exit Sub
-        Dim CardClicked As Short, TryAgain As Boolean, i As Integer, SelectOk As Boolean
-        CardClicked = 0
+        If CurrentPlayer <> Player Then Exit Sub
+        Dim CardClicked As Short, TryAgain As Boolean, i As Integer
         CardClicked = sender.Tag
         TryAgain = False
-        SelectOk = False
 
         ' The player leading the trick may play any card, so the follow-suit check is skipped.
-        If PlayerStarting = 1 Then                  'this is the player starting
-            SetUpMove(1, CardClicked)
+        If PlayerStarting = Player Then                  'this is the player starting
+            SetUpMove(Player, CardClicked)
             Exit Sub
         End If
 
             ' This scans only the south hand (Position = 1). If any card there matches
             ' CurrentSuit, the player must follow suit.
             For i = 1 To 52
-                If Cards(i).Position = 1 Then        ' is a south player card
+                If Cards(i).Position = Player Then        ' is a south player card
                     If Cards(i).IntSuit = CurrentSuit Then    'can not play this card player has still suit
                         TryAgain = True
                         Exit For
@@ -101,13 +99,13 @@ Public Class Table
             Next i
         If TryAgain = True Then
             If Cards(CardClicked).IntSuit = CurrentSuit Then
-                SetUpMove(1, CardClicked)
+                SetUpMove(Player, CardClicked)
             Else
                 ' The card is not played, so the player has to click again.
                 Result = MBox(My.Settings.Sname & " you have the current suit and must play it.", "Oops", vbNullString, vbNullString, , "You have the suit")
             End If
         Else
-            SetUpMove(1, CardClicked)         'OK all players do not have the current suit so OK play any
+            SetUpMove(Player, CardClicked)         'OK all players do not have the current suit so OK play any
         End If
 
     End Sub
@@ -214,25 +212,21 @@ Public Class Table
 
     Private Sub ChangeYourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeYourNameToolStripMenuItem.Click
 
-        Dim Flag As String
         Dim Temp As String
-        Flag = "Please enter your name."
         ' InputBox returns an empty string on Cancel, which leaves the name as it was.
-        Temp = InputBox(Flag)
+        Temp = InputBox("Please enter your name.")
         If Temp = "" Then Exit Sub
         My.Settings.Sname = Temp
         My.Settings.Save()
         ' The name label and the score label are both refreshed so they show the same name.
         LblNameS.Text = My.Settings.Sname
-        LblGameScoreS.Text = My.Settings.SName
+        LblGameScoreS.Text = My.Settings.Sname
 
     End Sub
 
     Private Sub ChangeWestNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeWestNameToolStripMenuItem.Click
-        Dim Flag As String
         Dim Temp As String
-        Flag = "Please enter a name for West."
-        Temp = InputBox(Flag)
+        Temp = InputBox("Please enter a name for West.")
         If Temp = "" Then Exit Sub
         My.Settings.Wname = Temp
         My.Settings.Save()
@@ -241,10 +235,8 @@ Public Class Table
     End Sub
 
     Private Sub ChangeNorthNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeNorthNameToolStripMenuItem.Click
-        Dim Flag As String
         Dim Temp As String
-        Flag = "Please enter a name for North."
-        Temp = InputBox(Flag)
+        Temp = InputBox("Please enter a name for North.")
         If Temp = "" Then Exit Sub
         My.Settings.NName = Temp
         My.Settings.Save()
@@ -253,12 +245,10 @@ Public Class Table
     End Sub
 
     Private Sub ChangeEastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeEastNameToolStripMenuItem.Click
-        Dim Flag As String
         Dim Temp As String
-        Flag = "Please enter a name for East."
-        Temp = InputBox(Flag)
+        Temp = InputBox("Please enter a name for East.")
         If Temp = "" Then Exit Sub
-        My.Settings.EName = Temp
+        My.Settings.Ename = Temp
         My.Settings.Save()
         LblNameEast.Text = My.Settings.Ename
         LblGameScoreE.Text = My.Settings.Ename
