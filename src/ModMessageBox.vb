@@ -2,7 +2,7 @@
 ''' Micon 1 shows the info picture and 2 the question picture; any other value keeps the picture
 ''' already on the form.
 ''' </summary>
-Module ModMessagMsgBox
+Module ModMessageBox
     Public Const TITLE = "Blackout"
     Public Const ERRORMSG = "Error"
     Public Message As Short
@@ -10,12 +10,11 @@ Module ModMessagMsgBox
 
     'This is returned by the form when something is clicked
     Public Function MBox(ByVal Mtxt As String, ByVal Mbut0 As String, ByVal Mbut1 As String, ByVal Mbut2 As String, Optional ByVal Micon As Integer = 0, Optional ByVal Mtitle As String = TITLE) As Integer
-        Dim MsgForm As FrmMessageBox = FrmMessageBox
-        MsgForm.RTBMessage.Text = Mtxt
+        FrmMessageBox.RTBMessage.Text = Mtxt
         FrmMessageBox.LblTitle.Text = "   " & Mtitle
-        MsgForm.BtnOne.Text = Mbut0
-        MsgForm.BtnTwo.Text = Mbut1
-        MsgForm.BtnThree.Text = Mbut2
+        FrmMessageBox.BtnOne.Text = Mbut0
+        FrmMessageBox.BtnTwo.Text = Mbut1
+        FrmMessageBox.BtnThree.Text = Mbut2
 
         If Micon = 1 Then
             FrmMessageBox.PictureBox1.Image = My.Resources.MSGBInfo1
@@ -25,13 +24,12 @@ Module ModMessagMsgBox
 
         ' An empty caption leaves that button's visibility as it already was.
         If Mbut1 <> "" Then
-            MsgForm.BtnTwo.Visible = True
+            FrmMessageBox.BtnTwo.Visible = True
         End If
         If Mbut2 <> "" Then
-            MsgForm.BtnThree.Visible = True
+            FrmMessageBox.BtnThree.Visible = True
         End If
 
-        MsgForm = Nothing
         FrmMessageBox.ShowDialog()
     End Function
 End Module
