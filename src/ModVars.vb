@@ -119,12 +119,11 @@ Module ModVars
         'Card Information
 
         Dim Counter As Short = 0
-        Dim SuiteText, ValueTest As String
+        Dim SuitText, ValueText As String
         Dim Suit As Integer
-        Dim SuitNumber As Byte
 
         ' Set to Nothing so the strings are not read before assignment.
-        SuiteText = Nothing : ValueTest = Nothing
+        SuitText = Nothing : ValueText = Nothing
         ' Seeds Rnd from the system timer, so later Rnd calls give a different sequence each run.
         Randomize()
         ' Index 0 of Cards is never filled. The deck occupies 1 to 52, so loops over the deck must
@@ -136,55 +135,51 @@ Module ModVars
         For Suit = 1 To 4
             Select Case Suit
                 Case 1
-                    SuiteText = "Diamonds"
-                    SuitNumber = 1
+                    SuitText = "Diamonds"
                 Case 2
-                    SuiteText = "Clubs"
-                    SuitNumber = 2
+                    SuitText = "Clubs"
                 Case 3
-                    SuiteText = "Hearts"
-                    SuitNumber = 3
+                    SuitText = "Hearts"
                 Case 4
-                    SuiteText = "Spades"
-                    SuitNumber = 4
+                    SuitText = "Spades"
             End Select
 
             'Set up Card Ranks
             For NumValue As Byte = 1 To 13
-                Cards(Counter).Suit = SuiteText
-                Cards(Counter).IntSuit = SuitNumber
+                Cards(Counter).Suit = SuitText
+                Cards(Counter).IntSuit = Suit
                 ' Ace is stored as 1 and King as 13, so Value on its own ranks the Ace lowest.
                 Cards(Counter).Value = NumValue
                 Select Case NumValue
                     Case 1
-                        ValueTest = "Ace"
+                        ValueText = "Ace"
                     Case 2
-                        ValueTest = "Two"
+                        ValueText = "Two"
                     Case 3
-                        ValueTest = "Three"
+                        ValueText = "Three"
                     Case 4
-                        ValueTest = "Four"
+                        ValueText = "Four"
                     Case 5
-                        ValueTest = "Five"
+                        ValueText = "Five"
                     Case 6
-                        ValueTest = "Six"
+                        ValueText = "Six"
                     Case 7
-                        ValueTest = "Seven"
+                        ValueText = "Seven"
                     Case 8
-                        ValueTest = "Eight"
+                        ValueText = "Eight"
                     Case 9
-                        ValueTest = "Nine"
+                        ValueText = "Nine"
                     Case 10
-                        ValueTest = "Ten"
+                        ValueText = "Ten"
                     Case 11
-                        ValueTest = "Jack"
+                        ValueText = "Jack"
                     Case 12
-                        ValueTest = "Queen"
+                        ValueText = "Queen"
                     Case 13
-                        ValueTest = "King"
+                        ValueText = "King"
                 End Select
-                Cards(Counter).ShortName = ValueTest
-                Cards(Counter).DisplayName = ValueTest & " of " & SuiteText
+                Cards(Counter).ShortName = ValueText
+                Cards(Counter).DisplayName = ValueText & " of " & SuitText
                 ' Card index is (suit - 1) * 13 + value, e.g. Queen of Hearts = 2 * 13 + 12 = 38.
                 ' The image assignments below rely on this order.
                 Counter += 1
