@@ -10,7 +10,7 @@ Module ModDealing
         PlayShuffle()
         PauseIt()
         For i = 1 To 52
-            If Cards(i).Position = 0 Then
+            If Cards(i).Position = Deck Then
                 TheCards(i).Left = x
                 TheCards(i).Top = y
                 TheCards(i).BringToFront()
@@ -74,7 +74,7 @@ Module ModDealing
                     TheCards(TheCard).BringToFront()
                     PauseIt()
                 Loop
-                TheCards(TheCard).Left = 544
+                TheCards(TheCard).Left = LeftEast
                 TheCards(TheCard).Top = TopEast
                 TheCards(TheCard).Image = My.Resources.CBE
                 TheCards(TheCard).BringToFront()
@@ -88,7 +88,7 @@ Module ModDealing
                     PauseIt()
                 Loop
                 TheCards(TheCard).Left = LeftSouth
-                TheCards(TheCard).Top = 427
+                TheCards(TheCard).Top = TopSouth
                 TheCards(TheCard).BringToFront()
                 LeftSouth = LeftSouth + 20
             Case 2 ' West
@@ -98,7 +98,7 @@ Module ModDealing
                     TheCards(TheCard).BringToFront()
                     PauseIt()
                 Loop
-                TheCards(TheCard).Left = 96
+                TheCards(TheCard).Left = LeftWest
                 TheCards(TheCard).Top = TopWest
                 TheCards(TheCard).Image = My.Resources.CBW
                 TheCards(TheCard).BringToFront()
@@ -111,7 +111,7 @@ Module ModDealing
                     PauseIt()
                 Loop
                 TheCards(TheCard).Left = LeftNorth
-                TheCards(TheCard).Top = 66
+                TheCards(TheCard).Top = TopNorth
                 TheCards(TheCard).Image = My.Resources.CBN
                 TheCards(TheCard).BringToFront()
                 LeftNorth = LeftNorth + 20
@@ -148,15 +148,12 @@ Module ModDealing
         ' East and West hands run down from 160 and North runs right from 216, 20 pixels per card.
         Dim EastOrig As Short = 160
         Dim WestOrig As Short = 160
-        Dim NorthOrig As Short = 66
-        Dim EL As Short = 544
         Dim NL As Short = 216
-        Dim WL As Short = 96
         Select Case Who
             Case 4 ' The Out East
                 For s = 1 To 52
                     If Cards(s).Position = 4 Then
-                        TheCards(s).Left = EL
+                        TheCards(s).Left = LeftEast
                         TheCards(s).Top = EastOrig
                         TheCards(s).Image = My.Resources.CBE
                         TheCards(s).BringToFront()
@@ -167,7 +164,7 @@ Module ModDealing
             Case 2 ' The Old West
                 For s = 1 To 52
                     If Cards(s).Position = 2 Then
-                        TheCards(s).Left = WL
+                        TheCards(s).Left = LeftWest
                         TheCards(s).Top = WestOrig
                         TheCards(s).Image = My.Resources.CBW
                         TheCards(s).BringToFront()
@@ -179,7 +176,7 @@ Module ModDealing
                 For s = 1 To 52
                     If Cards(s).Position = 3 Then
                         TheCards(s).Left = NL
-                        TheCards(s).Top = NorthOrig
+                        TheCards(s).Top = TopNorth
                         TheCards(s).Image = My.Resources.CBN
                         TheCards(s).BringToFront()
                         TheCards(s).Visible = True
@@ -189,10 +186,8 @@ Module ModDealing
         End Select
     End Sub
     Public Sub SortHand()
-        ' topPos is the horizontal step, 60 per card from 80, and leftPos is the row; ten cards
-        ' end at Left 620.
-        Dim topPos As Integer = 80
-        Dim leftPos As Integer = 427
+        ' leftPos steps 60 per card from 80 along the row at TopSouth; ten cards end at Left 620.
+        Dim leftPos As Integer = 80
         DelayMS = 0
         With Table
             ' Cards are laid in index order in blocks of 13, but the first card of each block (1,
@@ -200,66 +195,66 @@ Module ModDealing
             For i = 2 To 13
                 If Cards(i).Position = 1 Then
                     TheCards(i).Image = Cards(i).CardImage
-                    TheCards(i).Top = leftPos
-                    TheCards(i).Left = topPos
+                    TheCards(i).Top = TopSouth
+                    TheCards(i).Left = leftPos
                     TheCards(i).BringToFront()
-                    topPos = topPos + 60
+                    leftPos = leftPos + 60
                 End If
             Next
             If Cards(1).Position = 1 Then
                 TheCards(1).Image = Cards(1).CardImage
-                TheCards(1).Top = leftPos
-                TheCards(1).Left = topPos
+                TheCards(1).Top = TopSouth
+                TheCards(1).Left = leftPos
                 TheCards(1).BringToFront()
-                topPos = topPos + 60
+                leftPos = leftPos + 60
             End If
             For i = 15 To 26
                 If Cards(i).Position = 1 Then
                     TheCards(i).Image = Cards(i).CardImage
-                    TheCards(i).Top = leftPos
-                    TheCards(i).Left = topPos
+                    TheCards(i).Top = TopSouth
+                    TheCards(i).Left = leftPos
                     TheCards(i).BringToFront()
-                    topPos = topPos + 60
+                    leftPos = leftPos + 60
                 End If
             Next
             If Cards(14).Position = 1 Then
                 TheCards(14).Image = Cards(14).CardImage
-                TheCards(14).Top = leftPos
-                TheCards(14).Left = topPos
+                TheCards(14).Top = TopSouth
+                TheCards(14).Left = leftPos
                 TheCards(14).BringToFront()
-                topPos = topPos + 60
+                leftPos = leftPos + 60
             End If
             For i = 28 To 39
                 If Cards(i).Position = 1 Then
                     TheCards(i).Image = Cards(i).CardImage
-                    TheCards(i).Top = leftPos
-                    TheCards(i).Left = topPos
+                    TheCards(i).Top = TopSouth
+                    TheCards(i).Left = leftPos
                     TheCards(i).BringToFront()
-                    topPos = topPos + 60
+                    leftPos = leftPos + 60
                 End If
             Next
             If Cards(27).Position = 1 Then
                 TheCards(27).Image = Cards(27).CardImage
-                TheCards(27).Top = leftPos
-                TheCards(27).Left = topPos
+                TheCards(27).Top = TopSouth
+                TheCards(27).Left = leftPos
                 TheCards(27).BringToFront()
-                topPos = topPos + 60
+                leftPos = leftPos + 60
             End If
             For i = 41 To 52
                 If Cards(i).Position = 1 Then
                     TheCards(i).Image = Cards(i).CardImage
-                    TheCards(i).Top = leftPos
-                    TheCards(i).Left = topPos
+                    TheCards(i).Top = TopSouth
+                    TheCards(i).Left = leftPos
                     TheCards(i).BringToFront()
-                    topPos = topPos + 60
+                    leftPos = leftPos + 60
                 End If
             Next
             If Cards(40).Position = 1 Then
                 TheCards(40).Image = Cards(40).CardImage
-                TheCards(40).Top = leftPos
-                TheCards(40).Left = topPos
+                TheCards(40).Top = TopSouth
+                TheCards(40).Left = leftPos
                 TheCards(40).BringToFront()
-                topPos = topPos + 60
+                leftPos = leftPos + 60
             End If
         End With
         DelayMS = My.Settings.Speed
@@ -273,7 +268,7 @@ Module ModDealing
         Dim y As Single = 32
         PauseIt()
         For i = 1 To 52
-            If Cards(i).Position = 0 Then
+            If Cards(i).Position = Deck Then
                 TheCards(i).Left = x
                 TheCards(i).Top = y
                 TheCards(i).BringToFront()
@@ -294,16 +289,16 @@ Module ModDealing
             ' Starting offsets for each seat's stack; DealCards adds 20 per card, so they must be
             ' reset every hand.
             TopEast = 160 : TopWest = 160 : LeftSouth = 106 : LeftNorth = 216
-            ' 0, 5 and 20 lie outside the card, suit and seat ranges and mark that nothing is
-            ' chosen yet; Cards(0) is never filled, so its Value is 0.
-            StartCard = 0 : SecondCard = 0 : ThirdCard = 0 : FourthCard = 0 : CurrentSuit = 5
+            ' 0, NoSuit and NoPlayer lie outside the card, suit and seat ranges and mark that
+            ' nothing is chosen yet; Cards(0) is never filled, so its Value is 0.
+            StartCard = 0 : SecondCard = 0 : ThirdCard = 0 : FourthCard = 0 : CurrentSuit = NoSuit
             .LblTrumps.Text = "Trumps:"
-            CurrentPlayer = 20
+            CurrentPlayer = NoPlayer
             .StatusArea.Clear()
             ' Every Position goes back to 0 so GetSingleCard can draw from the whole deck again.
             For i = 1 To 52
                 TheCards(i).Image = My.Resources.CBS
-                Cards(i).Position = 0
+                Cards(i).Position = Deck
             Next i
             For i = 1 To 4
                 TricksMade(i) = 0 : BidsMade(i) = 0
@@ -333,8 +328,8 @@ Module ModDealing
             CarryOn = False
             HandOver = False
             HighCard = 0
-            PlayerStarting = 20 : PlayerSecond = 20 : PlayerThird = 20 : PlayerLast = 20
-            Trumps = 5 : Winning = 20
+            PlayerStarting = NoPlayer : PlayerSecond = NoPlayer : PlayerThird = NoPlayer : PlayerLast = NoPlayer
+            Trumps = NoSuit : Winning = NoPlayer
             ' The deal moves one seat on each hand, in the same order cards are dealt: 2, 3, 4, 1.
             If GameStarted = True Then
                 If Dealer = 2 Then
@@ -364,14 +359,14 @@ Module ModDealing
             CompactDeck()
             Deal()
             ' Drawn after Deal so the trump card comes from the cards left undealt.
-            Dim MySingleCard As Short = GetSingleCard()
-            Trumps = Cards(MySingleCard).IntSuit : CurrentSuit = Trumps
+            Dim TrumpCard As Short = GetSingleCard()
+            Trumps = Cards(TrumpCard).IntSuit : CurrentSuit = Trumps
             ' The trump card still has Position 0, so DeckToLeft moves it with the stock. It must
             ' be placed after this call or it would be pulled back into the pile.
             DeckToLeft() : PauseIt()
-            TheCards(MySingleCard).Image = Cards(MySingleCard).CardImage
-            TheCards(MySingleCard).Left = 20 : TheCards(MySingleCard).Top = 35
-            TheCards(MySingleCard).BringToFront()
+            TheCards(TrumpCard).Image = Cards(TrumpCard).CardImage
+            TheCards(TrumpCard).Left = 20 : TheCards(TrumpCard).Top = 35
+            TheCards(TrumpCard).BringToFront()
             PlayCardDown()
             AnnounceSuit() : UpdateStatus(My.Settings.Sname + " now the bidding begins.", 1)
             GetBids()
@@ -395,18 +390,15 @@ Module ModDealing
         End With
     End Sub
     Public Function GetSingleCard() As Short
-        Dim r As Short = 0
-        Dim CardIsOK As Boolean = False
         Dim MyCard As Short = 0
         ' Keeps drawing until an undealt card (Position 0) turns up, so with no undealt card left
         ' this never returns. The largest deal is 10 x 4 = 40 cards plus the trump card, 41 of 52.
-        Do While CardIsOK = False
+        Do
             ' Rnd is seeded by Randomize in SetUpCards and NewGame, not once per draw, and
             ' Int(Rnd() * 52) + 1 gives the indexes 1 to 52, each as likely as the others.
             MyCard = Int(Rnd() * 52) + 1
-            If Cards(MyCard).Position = 0 Then
-                r = MyCard : CardIsOK = True
-                Return r
+            If Cards(MyCard).Position = Deck Then
+                Return MyCard
             End If
         Loop
     End Function
