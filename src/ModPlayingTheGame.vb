@@ -431,18 +431,18 @@ Public Sub WhoWon()
         Dim TrumpsDiamond As Integer
         Dim TrumpsHeart As Integer
         Dim TrumpsSpade As Integer
-        Dim Clubs As Integer
-        Dim Diamonds As Integer
-        Dim Hearts As Integer
-        Dim Spades As Integer
+        Dim LedClub As Integer
+        Dim LedDiamond As Integer
+        Dim LedHeart As Integer
+        Dim LedSpade As Integer
 
         HighCard = 0
         Winning = 0    'reset winning 
         'makes the if statements very short and easier to code and improves
         'performance as they no longer run through all waiting statements if 
         'a match is found. Updated to ignore other elses once one is found.
-        If Trumps = 1 Then
-            ' all hearts are trumped.
+        If Trumps = Diamonds Then
+            ' all diamonds are trumped.
             If StartCard = 1 Or SecondCard = 1 Or ThirdCard = 1 Or FourthCard = 1 Then
                 HighCard = 1
                 WhoThrew()
@@ -451,10 +451,10 @@ Public Sub WhoWon()
             If (StartCard >= 2 And StartCard <= 13) Or (SecondCard >= 2 _
                     And SecondCard <= 13) Or (ThirdCard >= 2 And ThirdCard <= 13) Or _
                     (FourthCard >= 2 And FourthCard <= 13) Then
-                For TrumpsHeart = 13 To 2 Step -1
-                    If StartCard = TrumpsHeart Or SecondCard = _
-                            TrumpsHeart Or ThirdCard = TrumpsHeart Or FourthCard = TrumpsHeart Then
-                        HighCard = TrumpsHeart
+                For TrumpsDiamond = 13 To 2 Step -1
+                    If StartCard = TrumpsDiamond Or SecondCard = _
+                            TrumpsDiamond Or ThirdCard = TrumpsDiamond Or FourthCard = TrumpsDiamond Then
+                        HighCard = TrumpsDiamond
                         WhoThrew()
                         Exit Sub
                     End If
@@ -462,7 +462,7 @@ Public Sub WhoWon()
             End If
 
         End If
-        If Trumps = 2 Then
+        If Trumps = Clubs Then
             'all clubs trumped
             If StartCard = 14 Or SecondCard = 14 Or ThirdCard = 14 Or FourthCard = 14 Then
                 HighCard = 14
@@ -482,8 +482,8 @@ Public Sub WhoWon()
                 Next
             End If
         End If
-        If Trumps = 3 Then
-            'all diamonds trumped
+        If Trumps = Hearts Then
+            'all hearts trumped
             If StartCard = 27 Or SecondCard = 27 Or ThirdCard = 27 Or FourthCard = 27 Then
                 HighCard = 27
                 WhoThrew()
@@ -492,9 +492,9 @@ Public Sub WhoWon()
             If (StartCard >= 28 And StartCard <= 39) Or (SecondCard >= 28 _
                     And SecondCard <= 39) Or (ThirdCard >= 28 And ThirdCard <= 39) Or _
                     (FourthCard >= 28 And FourthCard <= 39) Then
-                For TrumpsDiamond = 39 To 28 Step -1
-                    If StartCard = TrumpsDiamond Or SecondCard = TrumpsDiamond Or ThirdCard = TrumpsDiamond Or FourthCard = TrumpsDiamond Then
-                        HighCard = TrumpsDiamond
+                For TrumpsHeart = 39 To 28 Step -1
+                    If StartCard = TrumpsHeart Or SecondCard = TrumpsHeart Or ThirdCard = TrumpsHeart Or FourthCard = TrumpsHeart Then
+                        HighCard = TrumpsHeart
                         WhoThrew()
                         Exit Sub
                     End If
@@ -502,7 +502,7 @@ Public Sub WhoWon()
                 Next
             End If
         End If
-        If Trumps = 4 Then
+        If Trumps = Spades Then
             'all spades trumped
             If StartCard = 40 Or SecondCard = 40 Or ThirdCard = 40 Or FourthCard = 40 Then
                 HighCard = 40
@@ -522,41 +522,41 @@ Public Sub WhoWon()
                 Next
             End If
         End If
-        If CurrentSuit = 1 Then
+        If CurrentSuit = Diamonds Then
             'No trump played so the highest card of the suit led wins
             If StartCard = 1 Or SecondCard = 1 Or ThirdCard = 1 Or FourthCard = 1 Then
                 HighCard = 1
                 WhoThrew()
                 Exit Sub
             End If
-            For Clubs = 13 To 2 Step -1
-                'target card is the highest Club
-                If StartCard = Clubs Or SecondCard = Clubs Or ThirdCard = Clubs _
-                            Or FourthCard = Clubs Then
-                    HighCard = Clubs
+            For LedDiamond = 13 To 2 Step -1
+                'target card is the highest Diamond
+                If StartCard = LedDiamond Or SecondCard = LedDiamond Or ThirdCard = LedDiamond _
+                            Or FourthCard = LedDiamond Then
+                    HighCard = LedDiamond
                     WhoThrew()
                     Exit Sub
                 End If
             Next
         End If
-        If CurrentSuit = 2 Then
+        If CurrentSuit = Clubs Then
             'No trump played so the highest card of the suit led wins
             If StartCard = 14 Or SecondCard = 14 Or ThirdCard = 14 Or FourthCard = 14 Then
                 HighCard = 14
                 WhoThrew()
                 Exit Sub
             End If
-            For Diamonds = 26 To 15 Step -1
-                'target card is the highest Diamond
-                If StartCard = Diamonds Or SecondCard = Diamonds Or ThirdCard _
-                    = Diamonds Or FourthCard = Diamonds Then
-                    HighCard = Diamonds
+            For LedClub = 26 To 15 Step -1
+                'target card is the highest Club
+                If StartCard = LedClub Or SecondCard = LedClub Or ThirdCard _
+                    = LedClub Or FourthCard = LedClub Then
+                    HighCard = LedClub
                     WhoThrew()
                     Exit Sub
                 End If
             Next
         End If
-        If CurrentSuit = 3 Then
+        If CurrentSuit = Hearts Then
 
             'No trump played so the highest card of the suit led wins
             If StartCard = 27 Or SecondCard = 27 Or ThirdCard = 27 Or FourthCard = 27 Then
@@ -564,18 +564,18 @@ Public Sub WhoWon()
                 WhoThrew()
                 Exit Sub
             End If
-            For Hearts = 39 To 28 Step -1
+            For LedHeart = 39 To 28 Step -1
                 'target card is the highest Heart
-                If (StartCard = Hearts) Or (SecondCard = Hearts) Or (ThirdCard _
-                        = Hearts) Or (FourthCard = Hearts) Then
-                    HighCard = Hearts
+                If (StartCard = LedHeart) Or (SecondCard = LedHeart) Or (ThirdCard _
+                        = LedHeart) Or (FourthCard = LedHeart) Then
+                    HighCard = LedHeart
                     WhoThrew()
                     Exit Sub
                 End If
             Next
 
         End If
-        If CurrentSuit = 4 Then
+        If CurrentSuit = Spades Then
             'Trump Not active but first card is a Spade which suit must Spades  and . 
             '       card picked up is a Spade so see if it is the highest
             If StartCard = 40 Or SecondCard = 40 Or ThirdCard = 40 Or FourthCard = 40 Then
@@ -583,11 +583,11 @@ Public Sub WhoWon()
                 WhoThrew()
                 Exit Sub
             End If
-            For Spades = 52 To 41 Step -1
+            For LedSpade = 52 To 41 Step -1
                 'target card is the highest Spade
-                If StartCard = Spades Or SecondCard = Spades Or ThirdCard _
-                    = Spades Or FourthCard = Spades Then
-                    HighCard = Spades
+                If StartCard = LedSpade Or SecondCard = LedSpade Or ThirdCard _
+                    = LedSpade Or FourthCard = LedSpade Then
+                    HighCard = LedSpade
                     WhoThrew()
                     Exit Sub
                 End If
