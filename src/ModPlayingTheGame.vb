@@ -900,18 +900,18 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
         '
         'always move the card played!!!!
         Dim CanFollowSuit As Boolean = False         'can the player follow suit
-        Dim Frounder As Boolean = False                 'did the player bid no tricks
-        Dim MustTake As Boolean = False                 'has the player reached his bid 
+        Dim BidNothing As Boolean = False                 'did the player bid no tricks
+        Dim ReachedBid As Boolean = False                 'has the player reached his bid 
         Dim CardToPlay As Short
 
-        'MUST GATHER INFORMATION DETERMINE PLAYER IS BID TAKER OR FROUNDER
+        'MUST GATHER INFORMATION DETERMINE PLAYER IS BID TAKER OR BIDDING NOTHING
         '      AND DETERMINE MY PLAYER SUITS AGAINST CURRENT LINE OF SUIT 
 
-        If BidsMade(Who) = 0 Then Frounder = True    'player bid no tricks
-        ' A player who bid 0 starts with both flags set, since TricksMade is then 0. MustTake
+        If BidsMade(Who) = 0 Then BidNothing = True    'player bid no tricks
+        ' A player who bid 0 starts with both flags set, since TricksMade is then 0. ReachedBid
         ' holds exactly while the tricks made equal the bid, and both flags are worked out afresh
         ' on every call.
-        If BidsMade(Who) = TricksMade(Who) Then MustTake = True  'player has made the bid
+        If BidsMade(Who) = TricksMade(Who) Then ReachedBid = True  'player has made the bid
         'There is only one card to the player so play it
         If NumCardsHand(Who) = 1 Then
             ' With one card left the choice is forced. This relies on NumCardsHand matching the
@@ -928,9 +928,9 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
         End If
         If PlayerStarting = Who Then
             'player starts so plays according to circumstances and sets the suit
-            If Frounder = False And MustTake = False Then
+            If BidNothing = False And ReachedBid = False Then
                 Dim count As Integer
-                'Frounder or MustTake knocks this out.
+                'BidNothing or ReachedBid knocks this out.
 
                 For count = 1 To 52
                     'This allows Aces to be thrown early in any game
@@ -969,7 +969,7 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
             Next
             If CanFollowSuit = True Then
 
-                If Frounder = False And MustTake = False Then
+                If BidNothing = False And ReachedBid = False Then
                     'Lead with the highest card of that suit as player wants to win a trick
                     For count = 52 To 1 Step -1
                         'Look for the highest card in the suit that was played first
@@ -1013,7 +1013,7 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
             End If
             If CanFollowSuit = False Then
                 'REACHED IF PLAYER CANNOT FOLLOW SUIT
-                If Frounder = True Or MustTake = True Then
+                If BidNothing = True Or ReachedBid = True Then
 
                     If CurrentSuit = Trumps Then
                         'play the first ace held
@@ -1076,7 +1076,7 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
                         End If
                     Next
                 End If
-                If Frounder = False Or MustTake = False Then
+                If BidNothing = False Or ReachedBid = False Then
                     'trump the trick with the highest trump held
                     For count = 52 To 1 Step -1
                         If Cards(count).Position = Who Then
@@ -1097,7 +1097,7 @@ Public Sub GetCardsToPlay(ByVal Who As Byte)
             End If
             ' this signals cards may be not set, throw first card in suit 
             '           if suit exists else play anything possible
-            If CardToPlay = Nothing Then
+            If CardToPlay = 0 Then
 
                 ' Reaching here with CardToPlay still 0 means no block above played a card. The
                 ' first held card of the led suit, or else any held card, is played so the turn
