@@ -210,12 +210,12 @@ Module ModGettingBids
         End If
     End Sub
     Public Sub GetBids()
-        Dim TheDealer As Byte
+        Dim FirstBidder As Byte
 
         ' Bidding starts with the seat after the dealer, seat 4 wrapping to 1; each case then runs
         ' the seats in order 1, 2, 3, 4 from that start.
-        If Dealer = 4 Then TheDealer = 1 Else TheDealer = Dealer + 1
-        Select Case TheDealer
+        If Dealer = East Then FirstBidder = Player Else FirstBidder = Dealer + 1
+        Select Case FirstBidder
             Case 1
                 UpdateStatus(My.Settings.Sname & " please make your bid above.", 1)
                 If Dealer <> 1 Then

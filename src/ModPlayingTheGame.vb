@@ -375,10 +375,10 @@ Public Sub WhoThrew()
         ' Position 0 takes the four cards out of every hand, since hand scans match Position = Who
         ' for seats 1 to 4. The trick variables go back to 0 so the next trick cannot match a card
         ' from this one.
-        Cards(StartCard).Position = 0
-        Cards(SecondCard).Position = 0
-        Cards(ThirdCard).Position = 0
-        Cards(FourthCard).Position = 0
+        Cards(StartCard).Position = Deck
+        Cards(SecondCard).Position = Deck
+        Cards(ThirdCard).Position = Deck
+        Cards(FourthCard).Position = Deck
         StartCard = 0
         SecondCard = 0
         ThirdCard = 0
@@ -609,13 +609,13 @@ Public Sub SetUpMove(ByVal Who As Byte, ByVal WhichCard As Short)
         End If
         ' Nobody is to play while the card moves and the trick is taken, so card_Click ignores a
         ' second click; the rotation below or WhoWon names the next player.
-        CurrentPlayer = 20
+        CurrentPlayer = NoPlayer
         ' NumCardsHand must drop before the next player is asked, because GetCardsToPlay uses a
         ' count of 1 to play the last card directly.
         NumCardsHand(Who) -= 1
         ' Position 5 marks a card as on the table. It no longer matches any seat in the Position =
         ' Who scans, so it cannot be chosen again.
-        Cards(WhichCard).Position = 5
+        Cards(WhichCard).Position = Discard
 
         Cards(WhichCard).CardPlayed = True
         Select Case Who
