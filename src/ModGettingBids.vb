@@ -98,67 +98,67 @@ Module ModGettingBids
         SuitTotals(Who)
 
 
-        'IF SPADES ARE TRUMP
-        If Trumps = 3 And NumSuit(3) > 3 Then
+        'more than 3 trump additional bid
+        If Trumps = Hearts And NumSuit(Hearts) > 3 Then
 
-            GetBid += NumSuit(3) - 3
-        ElseIf Trumps = 4 And NumSuit(4) > 3 Then            'HEARTS
+            GetBid += NumSuit(Hearts) - 3
+        ElseIf Trumps = Spades And NumSuit(Spades) > 3 Then
 
-            GetBid += NumSuit(4) - 3
-        ElseIf Trumps = 1 And NumSuit(1) > 3 Then            'swcs
+            GetBid += NumSuit(Spades) - 3
+        ElseIf Trumps = Diamonds And NumSuit(Diamonds) > 3 Then
 
-            GetBid += NumSuit(1) - 3
-        ElseIf Trumps = 2 And NumSuit(2) > 3 Then            'diamonds
+            GetBid += NumSuit(Diamonds) - 3
+        ElseIf Trumps = Clubs And NumSuit(Clubs) > 3 Then
 
-            GetBid += NumSuit(2) - 3
+            GetBid += NumSuit(Clubs) - 3
         End If
 
 
         'more than 4 trump additional bid
-        If Trumps = 3 And NumSuit(3) > 4 Then        'SPADES
+        If Trumps = Hearts And NumSuit(Hearts) > 4 Then
 
-            GetBid += NumSuit(3) - 4
-        ElseIf Trumps = 4 And NumSuit(4) > 4 Then            'HEARTS
+            GetBid += NumSuit(Hearts) - 4
+        ElseIf Trumps = Spades And NumSuit(Spades) > 4 Then
 
-            GetBid += NumSuit(4) - 4
-        ElseIf Trumps = 1 And NumSuit(1) > 4 Then       'clubs
+            GetBid += NumSuit(Spades) - 4
+        ElseIf Trumps = Diamonds And NumSuit(Diamonds) > 4 Then
 
-            GetBid += NumSuit(1) - 4
-        ElseIf Trumps = 2 And NumSuit(2) > 4 Then      'diamonds
+            GetBid += NumSuit(Diamonds) - 4
+        ElseIf Trumps = Clubs And NumSuit(Clubs) > 4 Then
 
-            GetBid += NumSuit(2) - 4
+            GetBid += NumSuit(Clubs) - 4
         End If
 
-        If Trumps = 3 And NumSuit(3) > 5 Then      'spades
-            GetBid += NumSuit(3) - 5
-        ElseIf Trumps = 4 And NumSuit(4) > 5 Then      'hearts
+        If Trumps = Hearts And NumSuit(Hearts) > 5 Then
+            GetBid += NumSuit(Hearts) - 5
+        ElseIf Trumps = Spades And NumSuit(Spades) > 5 Then
 
-            GetBid += NumSuit(4) - 5
-        ElseIf Trumps = 1 And NumSuit(1) > 5 Then      'clubs
-            GetBid += NumSuit(1) - 5
-        ElseIf Trumps = 2 And NumSuit(2) > 5 Then      'dia
-            GetBid += NumSuit(2) - 5
+            GetBid += NumSuit(Spades) - 5
+        ElseIf Trumps = Diamonds And NumSuit(Diamonds) > 5 Then
+            GetBid += NumSuit(Diamonds) - 5
+        ElseIf Trumps = Clubs And NumSuit(Clubs) > 5 Then
+            GetBid += NumSuit(Clubs) - 5
         End If
         ' With three or more trumps, one more trick is counted if any other suit is missing from
         ' the hand.
-        If Trumps = 3 And NumSuit(3) >= 3 Then                       'if 3 trumps
-            If NumSuit(4) <= 0 Or NumSuit(1) <= 0 Or NumSuit(2) <= 0 Then
+        If Trumps = Hearts And NumSuit(Hearts) >= 3 Then                       'if 3 trumps
+            If NumSuit(Spades) <= 0 Or NumSuit(Diamonds) <= 0 Or NumSuit(Clubs) <= 0 Then
                 ' if no other suit
                 GetBid += 1
             End If
 
-        ElseIf Trumps = 4 And NumSuit(4) >= 3 Then            'hearts
-            If NumSuit(3) <= 0 Or NumSuit(1) <= 0 Or NumSuit(2) <= 0 Then
+        ElseIf Trumps = Spades And NumSuit(Spades) >= 3 Then
+            If NumSuit(Hearts) <= 0 Or NumSuit(Diamonds) <= 0 Or NumSuit(Clubs) <= 0 Then
                 ' if no other suit
                 GetBid += 1
             End If
-        ElseIf Trumps = 1 And NumSuit(1) >= 3 Then      'clubs
-            If NumSuit(4) <= 0 Or NumSuit(3) <= 0 Or NumSuit(2) <= 0 Then
+        ElseIf Trumps = Diamonds And NumSuit(Diamonds) >= 3 Then
+            If NumSuit(Spades) <= 0 Or NumSuit(Hearts) <= 0 Or NumSuit(Clubs) <= 0 Then
                 ' if no other suit
                 GetBid += 1
             End If
-        ElseIf Trumps = 2 And NumSuit(2) >= 3 Then      'diamonds
-            If NumSuit(4) <= 0 Or NumSuit(1) <= 0 Or NumSuit(3) <= 0 Then
+        ElseIf Trumps = Clubs And NumSuit(Clubs) >= 3 Then
+            If NumSuit(Spades) <= 0 Or NumSuit(Diamonds) <= 0 Or NumSuit(Hearts) <= 0 Then
                 ' if no other suit
                 GetBid += 1
             End If
@@ -166,19 +166,19 @@ Module ModGettingBids
         End If
 
         ' Holding any trump raises a zero bid to one.
-        If Trumps = 3 And NumSuit(3) >= 1 Then             'if 1 trumps spades
+        If Trumps = Hearts And NumSuit(Hearts) >= 1 Then             'if 1 trumps
             If GetBid = 0 Then      'if all low denomination cards then
                 GetBid = 1
             End If
-        ElseIf Trumps = 4 And NumSuit(4) >= 1 Then            'hearts
+        ElseIf Trumps = Spades And NumSuit(Spades) >= 1 Then
             If GetBid = 0 Then      'if all low denomination cards then
                 GetBid = 1
             End If
-        ElseIf Trumps = 1 And NumSuit(1) >= 1 Then      'clubs
+        ElseIf Trumps = Diamonds And NumSuit(Diamonds) >= 1 Then
             If GetBid = 0 Then      'if all low denomination cards then
                 GetBid = 1
             End If
-        ElseIf Trumps = 2 And NumSuit(2) >= 1 Then  'diamonds'
+        ElseIf Trumps = Clubs And NumSuit(Clubs) >= 1 Then
             If GetBid = 0 Then      'if all low denomination cards then
                 GetBid = 1
             End If
