@@ -92,7 +92,6 @@ Private Sub MoveTable(ByVal WhichCard As Short, ByVal Who As Byte)
         'Updates the hand and game scores after a hand is over,
         'decides if a player has won and asks if the user
         'wishes to play on or not.
-        Dim count As Integer
         ' Scoring example: bid 3 and make 3 scores 13, while bid 3 and make 2 scores 2 in the
         ' normal game and nothing in blackout. Score holds the running game totals, and the hand
         ' labels show this hand only.
@@ -101,46 +100,38 @@ Private Sub MoveTable(ByVal WhichCard As Short, ByVal Who As Byte)
             'A player who makes exactly the tricks bid scores 10 more than the tricks made,
             '    otherwise the tricks made are scored.
             If TricksMade(1) = BidsMade(1) Then
-                count = 1
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreS.Text = (TricksMade(count) + 10)
+                Score(1) += (TricksMade(1) + 10)
+                Table.LblHandScoreS.Text = (TricksMade(1) + 10)
             Else
-                count = 1
-                Score(count) += TricksMade(count)
-                Table.LblHandScoreS.Text = TricksMade(count)
+                Score(1) += TricksMade(1)
+                Table.LblHandScoreS.Text = TricksMade(1)
             End If
             Table.LblGameScoreS.Text = My.Settings.Sname & " :" & Score(1)
             If TricksMade(2) = BidsMade(2) Then
-                count = 2
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreW.Text = (TricksMade(count) + 10)
+                Score(2) += (TricksMade(2) + 10)
+                Table.LblHandScoreW.Text = (TricksMade(2) + 10)
             Else
-                count = 2
-                Score(count) += TricksMade(count)
-                Table.LblHandScoreW.Text = (TricksMade(count))
+                Score(2) += TricksMade(2)
+                Table.LblHandScoreW.Text = (TricksMade(2))
             End If
 
             Table.LblGameScoreW.Text = My.Settings.Wname & " : " & Score(2)
             If TricksMade(3) = BidsMade(3) Then
-                count = 3
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreN.Text = (TricksMade(count) + 10)
+                Score(3) += (TricksMade(3) + 10)
+                Table.LblHandScoreN.Text = (TricksMade(3) + 10)
             Else
-                count = 3
-                Score(count) += TricksMade(count)
-                Table.LblHandScoreN.Text = (TricksMade(count))
+                Score(3) += TricksMade(3)
+                Table.LblHandScoreN.Text = (TricksMade(3))
 
             End If
             Table.LblGameScoreN.Text = My.Settings.NName & "  : " & Score(3)
             If TricksMade(4) = BidsMade(4) Then
-                count = 4
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreE.Text = (TricksMade(count) + 10)
+                Score(4) += (TricksMade(4) + 10)
+                Table.LblHandScoreE.Text = (TricksMade(4) + 10)
 
             Else
-                count = 4
-                Score(count) += TricksMade(count)
-                Table.LblHandScoreE.Text = (TricksMade(count))
+                Score(4) += TricksMade(4)
+                Table.LblHandScoreE.Text = (TricksMade(4))
 
             End If
             Table.LblGameScoreE.Text = My.Settings.Ename & "  :  " & Score(4)
@@ -148,9 +139,8 @@ Private Sub MoveTable(ByVal WhichCard As Short, ByVal Who As Byte)
             'Blackout game: only a player who makes the bid scores,
             'any other player's hand score is blacked out.
             If TricksMade(1) = BidsMade(1) Then
-                count = 1
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreS.Text = (TricksMade(count) + 10)
+                Score(1) += (TricksMade(1) + 10)
+                Table.LblHandScoreS.Text = (TricksMade(1) + 10)
             Else
                 ' A missed bid adds nothing in this mode. Only the label colour changes here; its
                 ' text and Score stay as they were.
@@ -158,27 +148,24 @@ Private Sub MoveTable(ByVal WhichCard As Short, ByVal Who As Byte)
             End If
             Table.LblGameScoreS.Text = My.Settings.Sname & " :" & Score(1)
             If TricksMade(2) = BidsMade(2) Then
-                count = 2
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreW.Text = (TricksMade(count) + 10)
+                Score(2) += (TricksMade(2) + 10)
+                Table.LblHandScoreW.Text = (TricksMade(2) + 10)
             Else
                 Table.LblHandScoreW.BackColor = Color.Black
             End If
 
             Table.LblGameScoreW.Text = My.Settings.Wname & " : " & Score(2)
             If TricksMade(3) = BidsMade(3) Then
-                count = 3
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreN.Text = (TricksMade(count) + 10)
+                Score(3) += (TricksMade(3) + 10)
+                Table.LblHandScoreN.Text = (TricksMade(3) + 10)
             Else
                 Table.LblHandScoreN.BackColor = Color.Black
 
             End If
             Table.LblGameScoreN.Text = My.Settings.NName & "  : " & Score(3)
             If TricksMade(4) = BidsMade(4) Then
-                count = 4
-                Score(count) += (TricksMade(count) + 10)
-                Table.LblHandScoreE.Text = (TricksMade(count) + 10)
+                Score(4) += (TricksMade(4) + 10)
+                Table.LblHandScoreE.Text = (TricksMade(4) + 10)
 
             Else
                 Table.LblHandScoreE.BackColor = Color.Black
